@@ -1,0 +1,21 @@
+Imports System.Linq
+Imports System.Web.ModelBinding
+Imports Capitolo07.Model
+
+Public Class _06_ListView
+    Inherits System.Web.UI.Page
+
+    Private db As New NorthwindEntities()
+
+    Protected Overrides Sub OnUnload(e As EventArgs)
+        db.Dispose()
+        MyBase.OnUnload(e)
+    End Sub
+
+    Public Function GetCustomers() As IQueryable(Of Customer)
+        Dim query = db.Customers.AsQueryable()
+        Return query
+    End Function
+
+
+End Class

@@ -1,0 +1,22 @@
+Imports System.Linq
+Imports System.Web.UI.WebControls
+Imports Capitolo07.Model
+
+Public Class _08_ListView_Gruppi
+    Inherits System.Web.UI.Page
+
+    Private db As New NorthwindEntities()
+
+    Protected Overrides Sub OnUnload(e As EventArgs)
+        db.Dispose()
+        MyBase.OnUnload(e)
+    End Sub
+
+
+    Public Function GetCustomers() As IQueryable(Of Customer)
+        Dim query = db.Customers.AsQueryable()
+        Return query
+    End Function
+
+
+End Class

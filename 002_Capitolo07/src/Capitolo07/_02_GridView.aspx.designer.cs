@@ -1,0 +1,11 @@
+namespace Capitolo07
+{
+    public partial class _02_GridView
+    {
+        protected global::System.Web.UI.HtmlControls.HtmlForm form1;
+
+        protected global::System.Web.UI.WebControls.DropDownList Countries;
+
+        protected global::System.Web.UI.WebControls.GridView Customers;
+    }
+}

@@ -1,0 +1,30 @@
+using System.Linq;
+using Capitolo07.Model;
+
+namespace Capitolo07
+{
+    public partial class _03_DetailsView : System.Web.UI.Page
+    {
+        private NorthwindEntities db = new NorthwindEntities();
+
+        /// <summary>
+        /// The context is disposed at unload, after the returned query has been enumerated during
+        /// rendering.
+        /// </summary>
+        protected override void OnUnload(System.EventArgs e)
+        {
+            db.Dispose();
+            base.OnUnload(e);
+        }
+
+        /// <summary>
+        /// The query stays unexecuted, so the control's paging runs on the database.
+        /// </summary>
+        public IQueryable<Model.Customer> GetCustomers()
+        {
+            var query = db.Customers.AsQueryable();
+
+            return query;
+        }
+    }
+}

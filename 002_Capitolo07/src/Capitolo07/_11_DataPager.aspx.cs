@@ -1,0 +1,37 @@
+using System.Collections.Generic;
+using System.Linq;
+using Capitolo07.Model;
+
+namespace Capitolo07
+{
+    public partial class _11_DataPager : System.Web.UI.Page
+    {
+        private NorthwindEntities db = new NorthwindEntities();
+
+        protected override void OnUnload(System.EventArgs e)
+        {
+            db.Dispose();
+            base.OnUnload(e);
+        }
+
+        /// <summary>
+        /// The query stays unexecuted, so the DataPager's skip and take run on the database.
+        /// </summary>
+        public IQueryable<Model.Customer> GetCustomers()
+        {
+            var query = db.Customers.AsQueryable();
+
+            return query;
+        }
+
+        /// <summary>
+        /// ToList runs the query right away, so the sorted country list exists while the context is
+        /// still open.
+        /// </summary>
+        public List<string> GetCountries()
+        {
+            return db.Customers.Select(x => x.Country).Distinct()
+                .OrderBy(x => x).ToList();
+        }
+    }
+}

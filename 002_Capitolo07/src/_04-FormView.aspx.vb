@@ -1,0 +1,23 @@
+Public Class _04_FormView
+    Inherits System.Web.UI.Page
+
+    Private db As New Capitolo07.Model.NorthwindEntities()
+
+    ''' <summary>
+    ''' Dispose at unload, after data binding has run the returned query.
+    ''' </summary>
+    Protected Overrides Sub OnUnload(e As EventArgs)
+        db.Dispose()
+        MyBase.OnUnload(e)
+    End Sub
+
+    ''' <summary>
+    ''' Returns every customer, unfiltered and unordered.
+    ''' </summary>
+    Public Function GetCustomers() As IQueryable(Of Capitolo07.Model.Customer)
+        Dim customersQuery As IQueryable(Of Capitolo07.Model.Customer) = db.Customers
+
+        Return customersQuery
+    End Function
+
+End Class
