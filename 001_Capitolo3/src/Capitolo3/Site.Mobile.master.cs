@@ -5,7 +5,7 @@ using System.Web.UI.WebControls;
 
 namespace Capitolo3
 {
-    public partial class Site_Mobile : System.Web.UI.MasterPage
+    public partial class Site_Mobile : SiteMasterPage
     {
         /// <summary>
         /// Header and Body are the areas content pages fill; both sit inside form1.
