@@ -35,7 +35,14 @@ Namespace System.Web.UI.WebControls
                     Dim command = connection.CreateCommand()
                     command.CommandText = String.Format("SELECT VALUE e FROM [{0}].[{1}] AS e", owner.DefaultContainerName, owner.EntitySetName)
                     Using reader = command.ExecuteReader(Data.CommandBehavior.SequentialAccess)
-                        entities.Load(reader)
+                        For i = 0 To reader.FieldCount - 1
+                            entities.Columns.Add(reader.GetName(i), reader.GetFieldType(i))
+                        Next
+                        While reader.Read()
+                            Dim values(reader.FieldCount - 1) As Object
+                            reader.GetValues(values)
+                            entities.Rows.Add(values)
+                        End While
                     End Using
                 End Using
                 Return entities.DefaultView
