@@ -8,7 +8,7 @@ set -euo pipefail
 ROOT=$(cd "$(dirname "$0")" && pwd)
 RUN=${RUN_DIR:-$ROOT/.run}
 export CAPITOLO3_PORT=${CAPITOLO3_PORT:-8080} CAPITOLO07_PORT=${CAPITOLO07_PORT:-8081}
-export PATH="$ROOT/stubs:$PATH" MONO_IOMAP=all
+export PATH="$ROOT/stubs:$PATH"
 PIDS=()
 trap 'kill ${PIDS[@]+"${PIDS[@]}"} 2>/dev/null; wait' EXIT
 
