@@ -36,11 +36,11 @@ Namespace Microsoft.AspNet.FriendlyUrls
         Inherits RouteBase
 
         Public Overrides Function GetRouteData(httpContext As HttpContextBase) As RouteData
-            Dim path = httpContext.Request.AppRelativeCurrentExecutionFilePath
-            If System.IO.Path.HasExtension(path) OrElse Not File.Exists(httpContext.Server.MapPath(path & ".aspx")) Then
+            Dim page = httpContext.Request.AppRelativeCurrentExecutionFilePath & ".aspx"
+            If Path.HasExtension(httpContext.Request.Path) OrElse Not File.Exists(httpContext.Server.MapPath(page)) Then
                 Return Nothing
             End If
-            Return New RouteData(Me, New FriendlyUrlHandler(path & ".aspx"))
+            Return New RouteData(Me, New FriendlyUrlHandler(page))
         End Function
 
         Public Overrides Function GetVirtualPath(requestContext As RequestContext, values As RouteValueDictionary) As VirtualPathData
