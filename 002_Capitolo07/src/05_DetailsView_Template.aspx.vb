@@ -13,8 +13,7 @@ Public Class _05_DetailsView_Template
     End Sub
 
     Public Function GetCustomers() As IQueryable(Of Customer)
-        Dim query = db.Customers.AsQueryable()
-        Return query
+        Return db.Customers
     End Function
 
     Public Function GetCountries() As List(Of String)

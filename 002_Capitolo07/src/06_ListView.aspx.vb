@@ -13,8 +13,7 @@ Public Class _06_ListView
     End Sub
 
     Public Function GetCustomers() As IQueryable(Of Customer)
-        Dim query = db.Customers.AsQueryable()
-        Return query
+        Return db.Customers
     End Function
 
 

@@ -14,8 +14,7 @@ Public Class _08_ListView_Gruppi
 
 
     Public Function GetCustomers() As IQueryable(Of Customer)
-        Dim query = db.Customers.AsQueryable()
-        Return query
+        Return db.Customers
     End Function
 
 

@@ -21,8 +21,7 @@ Partial Public Class _09_ListView_Edit
     End Sub
 
     Public Function GetCustomers() As IQueryable(Of Customer)
-        Dim query = db.Customers.AsQueryable()
-        Return query
+        Return db.Customers
     End Function
 
     Public Function GetCountries() As List(Of String)

@@ -20,8 +20,7 @@ Partial Public Class _11_DataPager
     End Sub
 
     Public Function GetCustomers() As IQueryable(Of Customer)
-        Dim query = db.Customers.AsQueryable()
-        Return query
+        Return db.Customers
     End Function
 
     Public Function GetCountries() As List(Of String)

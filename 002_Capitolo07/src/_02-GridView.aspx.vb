@@ -34,12 +34,11 @@ Public Class _02_GridView
 
     Public Function GetCountries() As IQueryable(Of Capitolo07.Model.Country)
         ' Order after Distinct, because Distinct does not keep an earlier ordering.
-        Dim countries = (From c In db.Customers
-                         Select c.Country).
-                        Distinct.
-                        OrderBy(Function(x) x).
-                        Select(Function(y) New Capitolo07.Model.Country With {.CountryName = y})
-        Return countries
+        Return (From c In db.Customers
+                Select c.Country).
+               Distinct.
+               OrderBy(Function(x) x).
+               Select(Function(y) New Capitolo07.Model.Country With {.CountryName = y})
     End Function
 
 End Class

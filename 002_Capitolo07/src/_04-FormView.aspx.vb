@@ -15,9 +15,7 @@ Public Class _04_FormView
     ''' Returns every customer, unfiltered and unordered.
     ''' </summary>
     Public Function GetCustomers() As IQueryable(Of Capitolo07.Model.Customer)
-        Dim customersQuery As IQueryable(Of Capitolo07.Model.Customer) = db.Customers
-
-        Return customersQuery
+        Return db.Customers
     End Function
 
 End Class

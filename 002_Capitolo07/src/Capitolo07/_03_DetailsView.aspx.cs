@@ -22,9 +22,7 @@ namespace Capitolo07
         /// </summary>
         public IQueryable<Model.Customer> GetCustomers()
         {
-            var query = db.Customers.AsQueryable();
-
-            return query;
+            return db.Customers;
         }
     }
 }

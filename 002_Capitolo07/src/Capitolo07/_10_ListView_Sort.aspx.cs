@@ -16,9 +16,7 @@ namespace Capitolo07
 
         public IQueryable<Model.Customer> GetCustomers()
         {
-            var query = db.Customers.AsQueryable();
-
-            return query;
+            return db.Customers;
         }
 
         /// <summary>
