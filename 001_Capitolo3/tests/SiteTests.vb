@@ -3,7 +3,7 @@ Imports System.Net.Http
 Imports Xunit
 
 ''' <summary>
-''' Each job of the Capitolo3 site, over HTTP against the site that "./run.sh test" starts.
+''' The Capitolo3 pages, over HTTP against the site that "./run.sh test" starts.
 ''' </summary>
 Public Class SiteTests
     Private Const IPhoneAgent As String = "Mozilla/5.0 (iPhone; U; CPU iPhone OS 2_2_1 like Mac OS X; en-us) AppleWebKit/525.18.1 (KHTML, like Gecko) Version/3.1.1 Mobile/5H11 Safari/525.20"
